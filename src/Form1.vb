@@ -142,11 +142,10 @@ Public Class Form1
         Dim jml As Integer = CInt(Label2.Text)
 
         For i As Integer = 0 To jml
-            ' Holds indexes 0 to 30 and is recreated on every pass. An index above 30 raises
-            ' IndexOutOfRangeException.
-            Dim arrDate(30) As Date
-            ' The cell's text is converted to a Date when it is assigned to Value.
-            DateTimePicker0.Value = DataGridView1.Rows(i).Cells(0).Value
+            ' Holds one index per row and is recreated on every pass.
+            Dim arrDate(jml) As Date
+            ' The cell's text is read as dd-MM-yyyy, whatever the culture.
+            DateTimePicker0.Value = Date.ParseExact(DataGridView1.Rows(i).Cells(0).Value, "dd-MM-yyyy", Globalization.CultureInfo.InvariantCulture)
             arrDate(i) = DateTimePicker0.Value
             Me.MonthCalendar1.AddBoldedDate(arrDate(i))
             Me.MonthCalendar1.UpdateBoldedDates()

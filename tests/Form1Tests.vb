@@ -19,4 +19,14 @@ Public Class Form1Tests
             Assert.Equal({"Date : 03-04-2026", "Hour : 09:00:00", "ToDo : y"}, root.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub StartBoldsEveryScheduleDate()
+        Dim days = Enumerable.Range(0, 32).Select(Function(i) New Date(2026, 11, 20).AddDays(i)).ToArray()
+        WriteReminder(days.Select(Function(d) New String() {"s", Format(d, "dd-MM-yyyy"), "08:00:00", "x"}).ToArray())
+        Using f As New Form1
+            f.Show()
+            Assert.Equal(days, f.MonthCalendar1.BoldedDates)
+        End Using
+    End Sub
 End Class
