@@ -66,6 +66,7 @@ Public Class Form1
             Dim textI As String
             If dokumen.DocumentElement.ChildNodes.Count >= 1 Then
                 For Each xnode1 As XmlNode In dokumen.DocumentElement.ChildNodes
+                    XAda = False
                     For Each xnode2 As XmlNode In xnode1.ChildNodes
                         If xnode2.Name = "Date" Then
                             If Format(Now.Date, "dd-MM-yyyy") = xnode2.InnerText Then
@@ -75,7 +76,7 @@ Public Class Form1
                         If XAda = True Then
                             If xnode2.Name = "Hour" Then
                                 ' Keeps the first five characters of the Hour text, so "08:15:00"
-                                ' becomes "08:15" to match the "hh:mm" format.
+                                ' becomes "08:15" to match the "HH:mm" format.
                                 textT = textT & Microsoft.VisualBasic.Mid(xnode2.InnerText, 1, 5) & ","
                             End If
                             If xnode2.Name = "ToDo" Then
@@ -85,7 +86,7 @@ Public Class Form1
                     Next
                 Next
             End If
-            If XAda = True Then
+            If textT <> "" Then
                 Dim waktu() As String
                 Dim nilwa() As String
                 waktu = Split(textT, ",")
@@ -94,7 +95,7 @@ Public Class Form1
                     ' Timer1 ticks every 1000 ms. The check also requires the seconds to read
                     ' "00", so a time fires only on the tick that lands on second zero of its
                     ' minute.
-                    If Format(Now, "hh:mm") = waktu(i) And Format(Now, "ss") = "00" Then
+                    If Format(Now, "HH:mm") = waktu(i) And Format(Now, "ss") = "00" Then
                         My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
                         MessageBox.Show(nilwa(i), "Reminder Alert")
                     End If
@@ -163,10 +164,11 @@ Public Class Form1
                 Dim textI As String
                 If dokumen.DocumentElement.ChildNodes.Count >= 1 Then
                     For Each xnode1 As XmlNode In dokumen.DocumentElement.ChildNodes
+                        XAda = False
                         For Each xnode2 As XmlNode In xnode1.ChildNodes
                             If xnode2.Name = "Date" Then
-                                ' The selected day is formatted month first here.
-                                If Format(Me.DateTimePicker2.Value, "MM-dd-yyyy") = xnode2.InnerText Then
+                                ' The selected day is formatted day first, as Date is stored.
+                                If Format(Me.DateTimePicker2.Value, "dd-MM-yyyy") = xnode2.InnerText Then
                                     XAda = True
                                 End If
                             End If
@@ -181,13 +183,13 @@ Public Class Form1
                         Next
                     Next
                 End If
-                If XAda = True Then
+                If textT <> "" Then
                     Dim waktu() As String
                     Dim nilwa() As String
                     waktu = Split(textT, ",")
                     nilwa = Split(textI, "~~~")
                     For i As Integer = 0 To UBound(waktu)
-                        If Format(Now, "hh:mm") = waktu(i) And Format(Now, "ss") = "00" Then
+                        If Format(Now, "HH:mm") = waktu(i) And Format(Now, "ss") = "00" Then
                             My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Asterisk)
                             MessageBox.Show(nilwa(i), "Reminder Alert")
                         End If
@@ -205,7 +207,7 @@ Public Class Form1
                             ni = New TreeNode("Schedule : " + rni.Attributes(0).Value)
                             For Each insideNode In rni.ChildNodes
                                 If insideNode.Name = "Date" Then
-                                    If Format(Me.DateTimePicker2.Value, "MM-dd-yyyy") = insideNode.InnerText Then
+                                    If Format(Me.DateTimePicker2.Value, "dd-MM-yyyy") = insideNode.InnerText Then
                                         rn.Nodes.Add(ni)
                                     End If
 
