@@ -28,6 +28,7 @@ Public Class Form1
                 With Me.TreeView1
                     .Nodes.Clear()
                     .Nodes.Add(rn)
+                    Me.DataGridView1.Rows.Clear()
                     For Each rni In dokumen.DocumentElement.ChildNodes
                         ' Each schedule element needs at least one attribute, and the first one is
                         ' used as its label.
@@ -112,8 +113,7 @@ Public Class Form1
         Dim rn As TreeNode
 
         Dim rni As XmlNode, ni As TreeNode, insideNode As XmlNode, childNode As TreeNode
-        dokumen.Load(xFile)
-        If dokumen.DocumentElement.ChildNodes.Count >= 1 Then
+        If cekFile() = True AndAlso dokumen.DocumentElement.ChildNodes.Count >= 1 Then
             rn = New TreeNode(dokumen.DocumentElement.Name)
             With Me.TreeView1
                 .Nodes.Add(rn)
@@ -135,7 +135,7 @@ Public Class Form1
 
         End If
 
-        dokumen.Load(xFile)
+        Call cekFile()
         ' The grid keeps its new-row placeholder, so RowCount is the number of dates plus one.
         ' Subtracting 2 gives the last row index. For example, 3 dates give a RowCount of 4, the
         ' label shows 2, and the loop runs 0 to 2.
@@ -218,11 +218,11 @@ Public Class Form1
                         Next
                         Me.TreeView2.ExpandAll()
                     Else
-                        Me.TreeView1.Nodes.Clear()
+                        Me.TreeView2.Nodes.Clear()
                         Me.Label1.Visible = True
                     End If
                 Else
-                    Me.TreeView1.Nodes.Clear()
+                    Me.TreeView2.Nodes.Clear()
                     Me.Label1.Visible = True
                 End If
             End If

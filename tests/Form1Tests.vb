@@ -27,6 +27,11 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartListsEverySchedule()
+        IO.File.Delete(Application.StartupPath & "/reminder.xml")
+        Using f As New Form1
+            f.Show()
+            Assert.True(f.Visible)
+        End Using
         WriteReminder({"a", "01-02-2026", "08:00:00", "x"}, {"b", "03-04-2026", "09:00:00", "y"}, {"c", "05-06-2026", "10:00:00", "z"})
         Using f As New Form1
             f.Show()
@@ -53,11 +58,13 @@ Public Class Form1Tests
         WriteReminder({"today", Format(Today, "dd-MM-yyyy"), PastHour, "x"}, {"other", Format(Today.AddDays(1), "dd-MM-yyyy"), PastHour, "y"})
         Using f As New Form1
             f.Show()
-            Pump(TimeSpan.FromSeconds(1.5))
+            Pump(TimeSpan.FromSeconds(2.5))
             Assert.Equal({"Schedule : today"}, f.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Assert.Equal(2, f.DataGridView1.RowCount)
             Assert.False(f.Label1.Visible)
             WriteReminder()
             Pump(TimeSpan.FromSeconds(1.5))
+            Assert.True(f.Visible)
             Assert.Equal(0, f.TreeView1.Nodes.Count)
             Assert.True(f.Label1.Visible)
         End Using
