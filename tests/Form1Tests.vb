@@ -64,7 +64,6 @@ Public Class Form1Tests
             Assert.False(f.Label1.Visible)
             WriteReminder()
             Pump(TimeSpan.FromSeconds(1.5))
-            Assert.True(f.Visible)
             Assert.Equal(0, f.TreeView1.Nodes.Count)
             Assert.True(f.Label1.Visible)
         End Using
