@@ -78,7 +78,7 @@ Public Class Form1
                             If xnode2.Name = "Hour" Then
                                 ' Keeps the first five characters of the Hour text, so "08:15:00"
                                 ' becomes "08:15" to match the "HH:mm" format.
-                                textT = textT & Microsoft.VisualBasic.Mid(xnode2.InnerText, 1, 5) & ","
+                                textT = textT & Mid(xnode2.InnerText, 1, 5) & ","
                             End If
                             If xnode2.Name = "ToDo" Then
                                 textI = textI & xnode2.InnerText & "~~~"
@@ -174,7 +174,7 @@ Public Class Form1
                             End If
                             If XAda = True Then
                                 If xnode2.Name = "Hour" Then
-                                    textT = textT & Microsoft.VisualBasic.Mid(xnode2.InnerText, 1, 5) & ","
+                                    textT = textT & Mid(xnode2.InnerText, 1, 5) & ","
                                 End If
                                 If xnode2.Name = "ToDo" Then
                                     textI = textI & xnode2.InnerText & "~~~"
