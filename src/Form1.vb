@@ -143,12 +143,9 @@ Public Class Form1
         Dim jml As Integer = CInt(Label2.Text)
 
         For i As Integer = 0 To jml
-            ' Holds one index per row and is recreated on every pass.
-            Dim arrDate(jml) As Date
             ' The cell's text is read as dd-MM-yyyy, whatever the culture.
             DateTimePicker0.Value = Date.ParseExact(DataGridView1.Rows(i).Cells(0).Value, "dd-MM-yyyy", Globalization.CultureInfo.InvariantCulture)
-            arrDate(i) = DateTimePicker0.Value
-            Me.MonthCalendar1.AddBoldedDate(arrDate(i))
+            Me.MonthCalendar1.AddBoldedDate(DateTimePicker0.Value)
             Me.MonthCalendar1.UpdateBoldedDates()
         Next
     End Sub
